@@ -1,0 +1,55 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbNR As System.Windows.Forms.CheckBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents nudSQlevel As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudNB As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbNB As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPOWER As System.Windows.Forms.Button
+    Friend WithEvents nudProc As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbNotch As System.Windows.Forms.CheckBox
+    Friend WithEvents nudNotch As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbProc As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents nudWidth As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudShift As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbAGCauto As System.Windows.Forms.CheckBox
+    Friend WithEvents rbSLOW As System.Windows.Forms.RadioButton
+    Friend WithEvents rbMID As System.Windows.Forms.RadioButton
+    Friend WithEvents rbFSAT As System.Windows.Forms.RadioButton
+    Friend WithEvents rbOFF As System.Windows.Forms.RadioButton
+    Friend WithEvents nudAPF As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbAPF As System.Windows.Forms.CheckBox
+    Friend WithEvents nudCON As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbCON As System.Windows.Forms.CheckBox
+    Friend WithEvents nudClar As NumericUpDown
+    Friend WithEvents cbXIT As System.Windows.Forms.CheckBox
+    Friend WithEvents cbRIT As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents rbVDD As System.Windows.Forms.RadioButton
+    Friend WithEvents rbID As System.Windows.Forms.RadioButton
+    Friend WithEvents rbSWR As System.Windows.Forms.RadioButton
+    Friend WithEvents rbCOMP As System.Windows.Forms.RadioButton
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents MeterBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents btn10 As System.Windows.Forms.Button
+    Friend WithEvents btn7R0 As System.Windows.Forms.Button
+    Friend WithEvents btn3R5 As System.Windows.Forms.Button
+    Friend WithEvents btn14 As System.Windows.Forms.Button
+    Friend WithEvents btn1R8 As System.Windows.Forms.Button
+    Friend WithEvents SyncSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btn430 As System.Windows.Forms.Button
+    Friend WithEvents btn144 As System.Windows.Forms.Button
+    Friend WithEvents btn50 As System.Windows.Forms.Button
+    Friend WithEvents btn28 As System.Windows.Forms.Button
+    Friend WithEvents btn24 As System.Windows.Forms.Button
+    Friend WithEvents btn21 As System.Windows.Forms.Button
+    Friend WithEvents btn18 As System.Windows.Forms.Button
+    Friend WithEvents txbClar As System.Windows.Forms.TextBox
+    Friend WithEvents cbMISC As System.Windows.Forms.CheckBox
+    Friend WithEvents cbS As System.Windows.Forms.CheckBox
+    Friend WithEvents rbALC As RadioButton
+End Class
