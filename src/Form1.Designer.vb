@@ -1718,7 +1718,8 @@ Partial Class Form1
         Me.CATport.BaudRate = 38400
         Me.CATport.Handshake = System.IO.Ports.Handshake.RequestToSend
         Me.CATport.PortName = "COM4"
-        Me.CATport.ReceivedBytesThreshold = 20
+        ' Mono's SerialPort does not implement this setter; Timer1_Tick polls the port there.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Me.CATport.ReceivedBytesThreshold = 20
         Me.CATport.RtsEnable = True
         '
         'Timer1

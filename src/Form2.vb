@@ -1,0 +1,16 @@
+''' <summary>
+''' Frequency book editor. Form1 opens it with ShowDialog(Me) and reads its dt again when it
+''' closes, so the grid edits, adds and deletes the owner's rows in place.
+''' </summary>
+Public Class Form2
+
+    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        DataGridView1.DataSource = CType(Owner, Form1).dt
+    End Sub
+
+    ' A cell still being edited is written to its row before Form1 reads the table.
+    Private Sub Form2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        DataGridView1.EndEdit()
+        BindingContext(DataGridView1.DataSource).EndCurrentEdit()
+    End Sub
+End Class

@@ -1,0 +1,91 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports RFP991
+
+Public Class StartTests
+
+    Private ReadOnly IniPath As String = Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "RFP991.ini")
+
+    Private Sub WithIni(lines As String, run As Action)
+        Dim shipped As String = File.ReadAllText(IniPath)
+        Try
+            File.WriteAllText(IniPath, lines)
+            run()
+        Finally
+            File.WriteAllText(IniPath, shipped)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StartTakesItsSettingsFromTheIniFile()
+        WithIni("#saved" & vbNewLine & "[CALL]:JA1ZZZ" & vbNewLine & "[IP]:127.0.0.1" & vbNewLine & "[Port]:50001" & vbNewLine &
+                "[COM]:/dev/pts/9" & vbNewLine & "[BPS]:9600" & vbNewLine & "[Step]:5kHz" & vbNewLine &
+                "[Width]:650" & vbNewLine & "[Height]:470" & vbNewLine,
+            Sub()
+                Using f As Form1 = Ui.Open()
+                    Assert.Equal("JA1ZZZ Remote Front Panel 991", f.Text)
+                    Assert.Equal("127.0.0.1", f.txbIP.Text)
+                    Assert.Equal("50001", f.txbPort.Text)
+                    Assert.Equal("/dev/pts/9", f.txbCOM.Text)
+                    Assert.Equal("9600", f.cbBR.Text)
+                    Assert.Equal("5kHz", f.cbStep.Text)
+                    Assert.Equal(5000D, f.nudVFOA.Increment)
+                    Assert.Equal(New Size(650, 470), f.Size)
+                    Assert.False(f.Panel1.Enabled)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WidthThatDoesNotParseKeepsTheDesignersSize()
+        WithIni("[Width]:wide" & vbNewLine & "[Height]:470" & vbNewLine,
+            Sub()
+                Using f As New Form1()
+                    Dim designed As Size = f.Size
+                    f.Show()
+                    Ui.Pump(Function() f.Visible)
+                    Assert.Equal(designed, f.Size)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BookEditShowsTheAppendedRowAndItsEditReachesTheBookList()
+        Using f As Form1 = Ui.Open()
+            f.nudVFOA.Value = 7074000
+            f.AppendAToolStripMenuItem.PerformClick()
+            Dim shown As Object = Nothing
+            Dim t As Timer = Ui.Answer(answerForm:=
+                Sub(d)
+                    Dim grid As DataGridView = CType(d, Form2).DataGridView1
+                    shown = grid.Rows(0).Cells(2).Value
+                    grid.CurrentCell = grid.Rows(0).Cells(1)
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = "JA1 net"
+                    CType(d.AcceptButton, Button).PerformClick()
+                End Sub)
+            f.EditEToolStripMenuItem1.PerformClick()
+            t.Stop()
+            Assert.Equal("7074000", shown)
+            Assert.Equal("JA1 net", f.cbBookSelect.Items(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramAndOkClosesIt()
+        Using f As Form1 = Ui.Open()
+            Dim about As Form = Nothing
+            Dim t As Timer = Ui.Answer(answerForm:=
+                Sub(d)
+                    about = d
+                    CType(d.AcceptButton, Button).PerformClick()
+                End Sub)
+            f.AboutVToolStripMenuItem.PerformClick()
+            t.Stop()
+            Assert.IsType(Of FormAbout)(about)
+            Assert.Contains("Remote Front Panel 991", CType(about, FormAbout).lblName.Text)
+            Assert.StartsWith("Version 1.", CType(about, FormAbout).lblVersion.Text)
+            Assert.False(about.Visible)
+        End Using
+    End Sub
+End Class
