@@ -24,6 +24,25 @@ Public Module Ui
         Return f
     End Function
 
+    ''' <summary>Shows Form1 and connects it by IP to the radio stand-in, once the whole status has come back.</summary>
+    Public Function Connected(radio As RadioStub.Radio) As RFP991.Form1
+        Dim f As RFP991.Form1 = Open()
+        f.rbIP.Checked = True
+        f.txbIP.Text = "127.0.0.1"
+        f.txbPort.Text = radio.ListenTcp(0).ToString()
+        f.btnConn.PerformClick()
+        Pump(Function() f.txbRx.Text.Contains("  BC0"))
+        Return f
+    End Function
+
+    ''' <summary>Disconnects, lets the replies still on their way arrive, and closes the form.</summary>
+    Public Sub Finish(f As RFP991.Form1)
+        If f.btnConn.Text = "DISC" Then f.btnConn.PerformClick()
+        Pump(Function() False, 0.3)
+        f.Close()
+        f.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Hands each modal box that opens to answer, once, until the returned timer is stopped. The
     ''' default answer notes a message box's text in seen and accepts it.
