@@ -395,9 +395,9 @@ nextloop:
     Private Sub btnXMIT_Click(sender As System.Object, e As System.EventArgs) Handles btnXMIT.Click
         Dim sendStr As String
 
-        ' Transmit state is held in the button colour; any colour other than black counts as
-        ' transmitting. XMIT chooses which meter reply MeterDraw uses.
-        If btnXMIT.ForeColor <> Color.Black Then
+        ' Transmit state is held in the button colour: red while transmitting. XMIT chooses which
+        ' meter reply MeterDraw uses.
+        If btnXMIT.ForeColor = Color.Red Then
             sendStr = "MX0;"
             SendPortStr(sendStr)
             btnXMIT.ForeColor = Color.Black
@@ -518,12 +518,12 @@ nextloop:
             Dim pos As Integer = str.IndexOf("IF")
             If pos >= 0 Then
                 ' Offsets are counted from "IF", so any text before it is dropped first.
-                ' Characters 15 to 18 hold the clarifier value, 19 the flag shown in cbRIT and 20
-                ' the flag shown in cbXIT. A reply shorter than 21 characters from "IF" throws in
+                ' Characters 14 to 18 hold the signed clarifier value, 19 the flag shown in cbRIT and
+                ' 20 the flag shown in cbXIT. A reply shorter than 21 characters from "IF" throws in
                 ' Substring, and the catch then returns False with the controls unchanged.
                 str = str.Substring(pos)
                 Dim reservedSpace = str.Substring(14)
-                Dim ClarString = str.Substring(15, 4)
+                Dim ClarString = str.Substring(14, 5)
                 Dim ClarEnable = str.Substring(19, 1)
                 Dim xmitState = str.Substring(20, 1)
 

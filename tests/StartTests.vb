@@ -9,7 +9,7 @@ Public Class StartTests
     Private Sub WithIni(lines As String, run As Action)
         Dim shipped As String = File.ReadAllText(IniPath)
         Try
-            File.WriteAllText(IniPath, lines)
+            If lines IsNot Nothing Then File.WriteAllText(IniPath, lines)
             run()
         Finally
             File.WriteAllText(IniPath, shipped)
@@ -47,6 +47,45 @@ Public Class StartTests
                     Assert.Equal(designed, f.Size)
                 End Using
             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveIniFileWritesTheBoxesAndTheSizeThatANewWindowReadsBack()
+        WithIni(Nothing,
+            Sub()
+                Using f As Form1 = Ui.Open()
+                    f.txbPort.Text = "50002"
+                    f.txbCOM.Text = "/tmp/rfp991/com"
+                    f.cbBR.Text = "9600"
+                    f.cbStep.Text = "1kHz"
+                    f.Size = New Size(660, 480)
+                    Dim seen As New List(Of String)
+                    Dim t As Timer = Ui.Answer(seen)
+                    f.IniFileIToolStripMenuItem.PerformClick()
+                    t.Stop()
+                    Assert.Equal({"正常に、Initファイルに構成情報を書き出しました"}, seen)
+                End Using
+                Assert.Contains("[Port]:50002", File.ReadAllLines(IniPath))
+                Using g As Form1 = Ui.Open()
+                    Assert.Equal({"127.0.0.1", "50002", "/tmp/rfp991/com", "9600", "1kHz"},
+                                 {g.txbIP.Text, g.txbPort.Text, g.txbCOM.Text, g.cbBR.Text, g.cbStep.Text})
+                    Assert.Equal(New Size(660, 480), g.Size)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResizeSetsTheSizesItNamesAndExitClosesTheWindow()
+        Dim f As Form1 = Ui.Open()
+        Dim sizes As New Dictionary(Of String, Size) From {
+            {"Compact", New Size(386, 350)}, {"Medium", New Size(710, 350)}, {"Large", New Size(710, 524)}}
+        For Each size As KeyValuePair(Of String, Size) In sizes
+            f.cbResize.Text = size.Key
+            f.cbResize.PerformClick()
+            Assert.Equal(size.Value, f.Size)
+        Next
+        f.ExitXToolStripMenuItem1.PerformClick()
+        Assert.True(Ui.Pump(Function() f.IsDisposed))
     End Sub
 
     <Fact>

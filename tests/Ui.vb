@@ -35,6 +35,40 @@ Public Module Ui
         Return f
     End Function
 
+    ''' <summary>Runs use on a panel connected to a fresh radio stand-in whose log starts empty.</summary>
+    Public Sub WithPanel(use As Action(Of RFP991.Form1, RadioStub.Radio))
+        Using radio As New RadioStub.Radio()
+            Dim f As RFP991.Form1 = Connected(radio)
+            Try
+                Pump(Function() False, 0.2)
+                SyncLock radio.Log
+                    radio.Log.Clear()
+                End SyncLock
+                use(f, radio)
+            Finally
+                Finish(f)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Pumps until the radio has received every one of the commands (without ";"); fails with those it has not.</summary>
+    Public Sub Receives(radio As RadioStub.Radio, ParamArray commands As String())
+        Dim missing As New List(Of String)
+        Pump(Function()
+                 SyncLock radio.Log
+                     missing = New List(Of String)(Array.FindAll(commands, Function(c) Not radio.Log.Contains(c)))
+                 End SyncLock
+                 Return missing.Count = 0
+             End Function)
+        Assert.Empty(missing)
+    End Sub
+
+    ''' <summary>Raises a mouse or key event on a control, as the user's click or key does.</summary>
+    Public Sub Raise(c As Control, handler As String, e As EventArgs)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Disconnects, lets the replies still on their way arrive, and closes the form.</summary>
     Public Sub Finish(f As RFP991.Form1)
         If f.btnConn.Text = "DISC" Then f.btnConn.PerformClick()
