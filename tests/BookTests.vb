@@ -1,0 +1,92 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Text
+Imports RFP991
+
+''' <summary>The frequency book: append, edit, save, load and choose an entry.</summary>
+Public Class BookTests
+
+    Private Shared ReadOnly ShiftJis As Encoding = Encoding.GetEncoding("Shift_JIS")
+
+    ' Answers the file dialog with path, then the message box that follows; returns the message.
+    Private Shared Function ThroughDialog(dialog As FileDialog, item As ToolStripMenuItem, path As String) As String
+        dialog.FileName = path
+        Dim seen As New List(Of String)
+        Dim t As Timer = Ui.Answer(seen)
+        item.PerformClick()
+        t.Stop()
+        Return seen(seen.Count - 1)
+    End Function
+
+    <Fact>
+    Public Sub AppendedRowsAreSavedLoadedBackAndChosenToTuneTheRadio()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        Ui.WithPanel(
+            Sub(f, radio)
+                f.AppendAToolStripMenuItem.PerformClick()
+                f.cbMode.Text = "FM"
+                f.nudVFOA.Value = 145000000
+                f.nudSQlevel.Value = 20
+                f.nudWidth.Value = 12
+                f.cbNarrow.Checked = True
+                f.rbAMP2.Checked = True
+                f.AppendAToolStripMenuItem.PerformClick()
+                Dim t As Timer = Ui.Answer(answerForm:=
+                    Sub(d)
+                        Dim grid As DataGridView = CType(d, Form2).DataGridView1
+                        grid.CurrentCell = grid.Rows(1).Cells(1)
+                        grid.BeginEdit(True)
+                        grid.EditingControl.Text = "呼出"
+                        CType(d.AcceptButton, Button).PerformClick()
+                    End Sub)
+                f.EditEToolStripMenuItem1.PerformClick()
+                t.Stop()
+                Assert.Equal("周波数帳の書込みを正常終了", ThroughDialog(f.SaveFileDialog1, f.FreqBookBToolStripMenuItem, csv))
+                Assert.Equal({"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
+                              """01"","""",""7074000"",""USB"",""0"",""10"",""0"",""0""",
+                              """02"",""呼出"",""145000000"",""FM"",""20"",""12"",""1"",""2"""},
+                             File.ReadAllLines(csv, ShiftJis))
+
+                f.cbMode.Text = "USB"
+                f.nudVFOA.Value = 7000000
+                f.nudSQlevel.Value = 0
+                f.nudWidth.Value = 10
+                f.cbNarrow.Checked = False
+                f.rbIPO.Checked = True
+                SyncLock radio.Log
+                    radio.Log.Clear()
+                End SyncLock
+                Assert.Equal("周波数帳を正常に取り込みました", ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv))
+                Assert.Equal({"7074000", "呼出"}, f.cbBookSelect.Items.Cast(Of String)())
+                f.cbBookSelect.SelectedIndex = 1
+                Assert.Equal({"FM", "145000000", "20", "12", "True", "True"},
+                    {f.cbMode.Text, f.nudVFOA.Value.ToString(), f.nudSQlevel.Value.ToString(), f.nudWidth.Value.ToString(),
+                     f.cbNarrow.Checked.ToString(), f.rbAMP2.Checked.ToString()})
+                Ui.Receives(radio, "MD04", "FA145000000", "SQ0020", "SH012", "NA01", "PA02")
+            End Sub)
+        File.Delete(csv)
+    End Sub
+
+    <Fact>
+    Public Sub EntriesWhoseFrequencyOrModeIsWrongGiveTheirMessageAndLeaveVfoAAlone()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllLines(csv, {"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
+                                 """01"",""empty"","""",""USB"",""0"",""10"",""0"",""0""",
+                                 """02"",""low"",""1000"",""USB"",""0"",""10"",""0"",""0""",
+                                 """03"",""mode"",""7100000"",""SSB"",""0"",""10"",""0"",""0""",
+                                 """04"",""point"",""7.1"",""USB"",""0"",""10"",""0"",""0"""}, ShiftJis)
+        Using f As Form1 = Ui.Open()
+            ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
+            Dim vfoA As Decimal = f.nudVFOA.Value
+            Dim seen As New List(Of String)
+            Dim t As Timer = Ui.Answer(seen)
+            For i As Integer = 0 To 3
+                f.cbBookSelect.SelectedIndex = i
+            Next
+            t.Stop()
+            Assert.Equal({"周波数欄が空白です", "周波数の値が不適切です", "モードの記述が不正です", "周波数帳内のデータが整数として不正です"}, seen)
+            Assert.Equal(vfoA, f.nudVFOA.Value)
+        End Using
+        File.Delete(csv)
+    End Sub
+End Class
