@@ -31,16 +31,7 @@ Public Class BookTests
                 f.cbNarrow.Checked = True
                 f.rbAMP2.Checked = True
                 f.AppendAToolStripMenuItem.PerformClick()
-                Dim t As Timer = Ui.Answer(answerForm:=
-                    Sub(d)
-                        Dim grid As DataGridView = CType(d, Form2).DataGridView1
-                        grid.CurrentCell = grid.Rows(1).Cells(1)
-                        grid.BeginEdit(True)
-                        grid.EditingControl.Text = "呼出"
-                        CType(d.AcceptButton, Button).PerformClick()
-                    End Sub)
-                f.EditEToolStripMenuItem1.PerformClick()
-                t.Stop()
+                Ui.NameBookRow(f, 1, "呼出")
                 Assert.Equal("周波数帳の書込みを正常終了", ThroughDialog(f.SaveFileDialog1, f.FreqBookBToolStripMenuItem, csv))
                 Assert.Equal({"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
                               """01"","""",""7074000"",""USB"",""0"",""10"",""0"",""0""",

@@ -93,19 +93,7 @@ Public Class StartTests
         Using f As Form1 = Ui.Open()
             f.nudVFOA.Value = 7074000
             f.AppendAToolStripMenuItem.PerformClick()
-            Dim shown As Object = Nothing
-            Dim t As Timer = Ui.Answer(answerForm:=
-                Sub(d)
-                    Dim grid As DataGridView = CType(d, Form2).DataGridView1
-                    shown = grid.Rows(0).Cells(2).Value
-                    grid.CurrentCell = grid.Rows(0).Cells(1)
-                    grid.BeginEdit(True)
-                    grid.EditingControl.Text = "JA1 net"
-                    CType(d.AcceptButton, Button).PerformClick()
-                End Sub)
-            f.EditEToolStripMenuItem1.PerformClick()
-            t.Stop()
-            Assert.Equal("7074000", shown)
+            Assert.Equal("7074000", Ui.NameBookRow(f, 0, "JA1 net"))
             Assert.Equal("JA1 net", f.cbBookSelect.Items(0))
         End Using
     End Sub

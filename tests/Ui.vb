@@ -78,6 +78,26 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Types a name into a row of the frequency book through Book(K) > Edit(E) and closes the editor
+    ''' with OK; returns the frequency the editor showed in that row.
+    ''' </summary>
+    Public Function NameBookRow(f As RFP991.Form1, row As Integer, name As String) As Object
+        Dim shown As Object = Nothing
+        Dim t As Timer = Answer(answerForm:=
+            Sub(d)
+                Dim grid As DataGridView = CType(d, RFP991.Form2).DataGridView1
+                shown = grid.Rows(row).Cells(2).Value
+                grid.CurrentCell = grid.Rows(row).Cells(1)
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = name
+                CType(d.AcceptButton, Button).PerformClick()
+            End Sub)
+        f.EditEToolStripMenuItem1.PerformClick()
+        t.Stop()
+        Return shown
+    End Function
+
+    ''' <summary>
     ''' Hands each modal box that opens to answer, once, until the returned timer is stopped. The
     ''' default answer notes a message box's text in seen and accepts it.
     ''' </summary>
