@@ -72,10 +72,8 @@ Public Class Radio
                 For Each k As String In State.Keys
                     If command.StartsWith(k) AndAlso k.Length > key.Length Then key = k
                 Next
-                If key = "" Then
-                ElseIf command = key Then
-                    Return key & State(key) & ";"
-                Else
+                If key.Length > 0 Then
+                    If command = key Then Return key & State(key) & ";"
                     State(key) = command.Substring(key.Length)
                 End If
             End If
