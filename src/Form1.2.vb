@@ -430,7 +430,7 @@ nextloop:
 
     End Sub
 
-    Private Sub BANDDataBToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BANDDataBToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles BANDDataBToolStripMenuItem.Click
         OpenFileDialog1.Filter = "Text file(*.txt)|*.txt"
         If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.OK Then
             Exit Sub

@@ -70,6 +70,7 @@ Partial Class Form1
         Me.ExitxToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LoadLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FreqBookFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BANDDataBToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveSToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.IniFileIToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FreqBookBToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -850,7 +851,7 @@ Partial Class Form1
         '
         'LoadLToolStripMenuItem
         '
-        Me.LoadLToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FreqBookFToolStripMenuItem})
+        Me.LoadLToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FreqBookFToolStripMenuItem, Me.BANDDataBToolStripMenuItem})
         Me.LoadLToolStripMenuItem.Name = "LoadLToolStripMenuItem"
         Me.LoadLToolStripMenuItem.Size = New System.Drawing.Size(114, 22)
         Me.LoadLToolStripMenuItem.Text = "Load(&L)"
@@ -860,6 +861,12 @@ Partial Class Form1
         Me.FreqBookFToolStripMenuItem.Name = "FreqBookFToolStripMenuItem"
         Me.FreqBookFToolStripMenuItem.Size = New System.Drawing.Size(137, 22)
         Me.FreqBookFToolStripMenuItem.Text = "FreqBook(&F)"
+        '
+        'BANDDataBToolStripMenuItem
+        '
+        Me.BANDDataBToolStripMenuItem.Name = "BANDDataBToolStripMenuItem"
+        Me.BANDDataBToolStripMenuItem.Size = New System.Drawing.Size(137, 22)
+        Me.BANDDataBToolStripMenuItem.Text = "BandData(&B)"
         '
         'SaveSToolStripMenuItem
         '

@@ -64,6 +64,7 @@ Partial Public Class Form1
     Friend WithEvents Label5 As Label
     Friend WithEvents cbBR As ComboBox
     Friend WithEvents FreqBookFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BANDDataBToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents GroupBox5 As GroupBox
     Friend WithEvents btnEnter As Button
     Friend WithEvents rbHz As RadioButton

@@ -8,16 +8,6 @@ Public Class BookTests
 
     Private Shared ReadOnly ShiftJis As Encoding = Encoding.GetEncoding("Shift_JIS")
 
-    ' Answers the file dialog with path, then the message box that follows; returns the message.
-    Private Shared Function ThroughDialog(dialog As FileDialog, item As ToolStripMenuItem, path As String) As String
-        dialog.FileName = path
-        Dim seen As New List(Of String)
-        Dim t As Timer = Ui.Answer(seen)
-        item.PerformClick()
-        t.Stop()
-        Return seen(seen.Count - 1)
-    End Function
-
     <Fact>
     Public Sub AppendedRowsAreSavedLoadedBackAndChosenToTuneTheRadio()
         Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
@@ -32,7 +22,7 @@ Public Class BookTests
                 f.rbAMP2.Checked = True
                 f.AppendAToolStripMenuItem.PerformClick()
                 Ui.NameBookRow(f, 1, "呼出")
-                Assert.Equal("周波数帳の書込みを正常終了", ThroughDialog(f.SaveFileDialog1, f.FreqBookBToolStripMenuItem, csv))
+                Assert.Equal("周波数帳の書込みを正常終了", Ui.ThroughDialog(f.SaveFileDialog1, f.FreqBookBToolStripMenuItem, csv))
                 Assert.Equal({"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
                               """01"","""",""7074000"",""USB"",""0"",""10"",""0"",""0""",
                               """02"",""呼出"",""145000000"",""FM"",""20"",""12"",""1"",""2"""},
@@ -47,7 +37,7 @@ Public Class BookTests
                 SyncLock radio.Log
                     radio.Log.Clear()
                 End SyncLock
-                Assert.Equal("周波数帳を正常に取り込みました", ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv))
+                Assert.Equal("周波数帳を正常に取り込みました", Ui.ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv))
                 Assert.Equal({"7074000", "呼出"}, f.cbBookSelect.Items.Cast(Of String)())
                 f.cbBookSelect.SelectedIndex = 1
                 Assert.Equal({"FM", "145000000", "20", "12", "True", "True"},
@@ -67,7 +57,7 @@ Public Class BookTests
                                  """03"",""mode"",""7100000"",""SSB"",""0"",""10"",""0"",""0""",
                                  """04"",""point"",""7.1"",""USB"",""0"",""10"",""0"",""0"""}, ShiftJis)
         Using f As Form1 = Ui.Open()
-            ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
+            Ui.ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
             Dim vfoA As Decimal = f.nudVFOA.Value
             Dim seen As New List(Of String)
             Dim t As Timer = Ui.Answer(seen)

@@ -228,6 +228,20 @@ Public Class PanelTests
     End Sub
 
     <Fact>
+    Public Sub LoadBandDataReplacesTheBandListWhoseLineOrderGivesTheBandCode()
+        Dim bands As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
+        IO.File.WriteAllLines(bands, {"40m", "20m"})
+        Ui.WithPanel(
+            Sub(f, radio)
+                Ui.ThroughDialog(f.OpenFileDialog1, f.BANDDataBToolStripMenuItem, bands)
+                Assert.Equal({"40m", "20m"}, f.cbBandSelect.Items.Cast(Of String)())
+                f.cbBandSelect.SelectedIndex = 1
+                Ui.Receives(radio, "BS01", "FA")
+            End Sub)
+        IO.File.Delete(bands)
+    End Sub
+
+    <Fact>
     Public Sub MetersPollTheLevelAndShowTheChosenMeter()
         Ui.WithPanel(
             Sub(f, radio)

@@ -97,6 +97,16 @@ Public Module Ui
         Return shown
     End Function
 
+    ' Answers the file dialog with path, then the message box that follows; returns the message.
+    Public Function ThroughDialog(dialog As FileDialog, item As ToolStripMenuItem, path As String) As String
+        dialog.FileName = path
+        Dim seen As New List(Of String)
+        Dim t As Timer = Ui.Answer(seen)
+        item.PerformClick()
+        t.Stop()
+        Return seen(seen.Count - 1)
+    End Function
+
     ''' <summary>
     ''' Hands each modal box that opens to answer, once, until the returned timer is stopped. The
     ''' default answer notes a message box's text in seen and accepts it.
