@@ -231,7 +231,12 @@ Partial Public Class Form1
 
         If IO.File.Exists(fPath) Then
             Dim myProcess As System.Diagnostics.Process
-            myProcess = System.Diagnostics.Process.Start(fPath)
+            If Type.GetType("Mono.Runtime") Is Nothing Then
+                myProcess = System.Diagnostics.Process.Start(fPath)
+            Else
+                ' Mono's shell execute opens no document: it is handed to the desktop's opener.
+                myProcess = System.Diagnostics.Process.Start("xdg-open", """" & fPath.Replace("\", "/") & """")
+            End If
         Else
             MsgBox(Filename & "が存在しません" & vbCrLf & fPath)
         End If
