@@ -97,7 +97,7 @@ Public Module Ui
         Return shown
     End Function
 
-    ' Answers the file dialog with path, then the message box that follows; returns the message.
+    ' Answers the file dialog with path, then any message box that follows; returns the last box's text.
     Public Function ThroughDialog(dialog As FileDialog, item As ToolStripMenuItem, path As String) As String
         dialog.FileName = path
         Dim seen As New List(Of String)
