@@ -830,7 +830,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "FORM RESIZE"
-    Private Sub cbResize_Click(sender As Object, e As EventArgs) Handles cbResize.Click
+    Private Sub cbResize_Click(sender As Object, e As EventArgs) Handles cbResize.Click, cbResize.SelectedIndexChanged
         If cbResize.Text = "Compact" Then
             Me.Width = 386
             Me.Height = 350

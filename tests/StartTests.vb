@@ -75,13 +75,12 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub ResizeSetsTheSizesItNamesAndExitClosesTheWindow()
+    Public Sub ChoosingAResizeSizeSetsTheSizeItNamesAndExitClosesTheWindow()
         Dim f As Form1 = Ui.Open()
         Dim sizes As New Dictionary(Of String, Size) From {
             {"Compact", New Size(386, 350)}, {"Medium", New Size(710, 350)}, {"Large", New Size(710, 524)}}
         For Each size As KeyValuePair(Of String, Size) In sizes
-            f.cbResize.Text = size.Key
-            f.cbResize.PerformClick()
+            f.cbResize.SelectedIndex = f.cbResize.Items.IndexOf(size.Key)
             Assert.Equal(size.Value, f.Size)
         Next
         f.ExitXToolStripMenuItem1.PerformClick()
