@@ -86,9 +86,9 @@ Partial Public Class Form1
 
     ' 表に１行追加
     Private Sub AppendAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AppendAToolStripMenuItem.Click
-        ' Columns are created only while the table has no rows, so the first append also builds
-        ' the schema that ExecQSY reads by index.
-        If dt.Rows.Count = 0 Then
+        ' Columns are created only while the table has none yet, so the first append also builds
+        ' the schema that ExecQSY reads by index; a loaded or emptied book keeps its columns.
+        If dt.Columns.Count = 0 Then
 
             dt.Columns.Add("Order", System.Type.GetType("System.String"))
             dt.Columns.Add("Name", System.Type.GetType("System.String"))

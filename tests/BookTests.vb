@@ -70,4 +70,23 @@ Public Class BookTests
         End Using
         File.Delete(csv)
     End Sub
+
+    <Fact>
+    Public Sub AppendToALoadedBookEmptiedByACancelledLoadAddsTheRowUnderItsColumns()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllLines(csv, {"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
+                                 """01"",""net"",""7100000"",""LSB"",""0"",""10"",""0"",""0"""}, ShiftJis)
+        Using f As Form1 = Ui.Open()
+            Ui.ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
+            Dim t As Timer = Ui.Answer(answerForm:=Sub(d) CType(If(d.CancelButton, d.AcceptButton), IButtonControl).PerformClick())
+            f.FreqBookFToolStripMenuItem.PerformClick()
+            t.Stop()
+            Assert.Equal(0, f.dt.Rows.Count)
+            f.nudVFOA.Value = 14074000
+            f.AppendAToolStripMenuItem.PerformClick()
+            Assert.Equal(8, f.dt.Columns.Count)
+            Assert.Equal("14074000", f.dt.Rows.Cast(Of DataRow)().Single()("Freq"))
+        End Using
+        File.Delete(csv)
+    End Sub
 End Class
