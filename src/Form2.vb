@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Frequency book editor. Form1 opens it with ShowDialog(Me) and reads its dt again when it
-''' closes, so the grid edits, adds and deletes the owner's rows in place.
+''' closes, so the grid edits and deletes the owner's rows in place (rows come from Book > Append).
 ''' </summary>
 Public Class Form2
 

@@ -78,14 +78,16 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Types a name into a row of the frequency book through Book(K) > Edit(E) and closes the editor
-    ''' with OK; returns the frequency the editor showed in that row.
+    ''' Types a name into a row of the frequency book through Book(K) > Edit(E), whose grid shows the
+    ''' book's rows and no new-row line, and closes the editor with OK; returns the frequency the
+    ''' editor showed in that row.
     ''' </summary>
     Public Function NameBookRow(f As RFP991.Form1, row As Integer, name As String) As Object
         Dim shown As Object = Nothing
         Dim t As Timer = Answer(answerForm:=
             Sub(d)
                 Dim grid As DataGridView = CType(d, RFP991.Form2).DataGridView1
+                Assert.Equal(f.dt.Rows.Count, grid.Rows.Count)
                 shown = grid.Rows(row).Cells(2).Value
                 grid.CurrentCell = grid.Rows(row).Cells(1)
                 grid.BeginEdit(True)
