@@ -1,7 +1,8 @@
 ' Stand-in for the transceiver, which is a device: a plain CAT port on 127.0.0.1 and on the rig
 ' end of a pty pair, holding the radio's settings so that the front panel can be run and tested
 ' without a radio. It reads commands up to each ";", logs each one, answers queries from its
-' state, applies settings and never answers a setting.
+' state, applies settings, never answers a setting and answers "?;" to a command it can't
+' carry out.
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Net
@@ -117,7 +118,15 @@ Public Class Radio
                 pending &= Encoding.ASCII.GetString(buffer, 0, count)
                 Dim pos As Integer = pending.IndexOf(";"c)
                 Do While pos >= 0
-                    Dim reply As Byte() = Encoding.ASCII.GetBytes(Answer(pending.Substring(0, pos)))
+                    Dim answered As String
+                    Try
+                        answered = Answer(pending.Substring(0, pos))
+                    Catch ex As Exception
+                        ' A command it can't read or carry out (RU with no number, an unknown band)
+                        ' gets "?;", as a radio answers it, and the port goes on.
+                        answered = "?;"
+                    End Try
+                    Dim reply As Byte() = Encoding.ASCII.GetBytes(answered)
                     stream.Write(reply, 0, reply.Length)
                     stream.Flush()
                     pending = pending.Substring(pos + 1)
