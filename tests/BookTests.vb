@@ -8,6 +8,13 @@ Public Class BookTests
 
     Private Shared ReadOnly ShiftJis As Encoding = Encoding.GetEncoding("Shift_JIS")
 
+    ' Writes a book file with the header and the given rows to a new temporary file; returns its path.
+    Private Shared Function BookFile(ParamArray rows As String()) As String
+        Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllLines(csv, {"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP"}.Concat(rows), ShiftJis)
+        Return csv
+    End Function
+
     <Fact>
     Public Sub AppendedRowsAreSavedLoadedBackAndChosenToTuneTheRadio()
         Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
@@ -50,12 +57,10 @@ Public Class BookTests
 
     <Fact>
     Public Sub EntriesWhoseFrequencyOrModeIsWrongGiveTheirMessageAndLeaveVfoAAlone()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
-        File.WriteAllLines(csv, {"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
-                                 """01"",""empty"","""",""USB"",""0"",""10"",""0"",""0""",
-                                 """02"",""low"",""1000"",""USB"",""0"",""10"",""0"",""0""",
-                                 """03"",""mode"",""7100000"",""SSB"",""0"",""10"",""0"",""0""",
-                                 """04"",""point"",""7.1"",""USB"",""0"",""10"",""0"",""0"""}, ShiftJis)
+        Dim csv As String = BookFile("""01"",""empty"","""",""USB"",""0"",""10"",""0"",""0""",
+                                     """02"",""low"",""1000"",""USB"",""0"",""10"",""0"",""0""",
+                                     """03"",""mode"",""7100000"",""SSB"",""0"",""10"",""0"",""0""",
+                                     """04"",""point"",""7.1"",""USB"",""0"",""10"",""0"",""0""")
         Using f As Form1 = Ui.Open()
             Ui.ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
             Dim vfoA As Decimal = f.nudVFOA.Value
@@ -73,9 +78,7 @@ Public Class BookTests
 
     <Fact>
     Public Sub AppendToALoadedBookEmptiedByACancelledLoadAddsTheRowUnderItsColumns()
-        Dim csv As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".csv")
-        File.WriteAllLines(csv, {"Order,Name,Freq,Mode,SQL,Width,Narrow,PreAMP",
-                                 """01"",""net"",""7100000"",""LSB"",""0"",""10"",""0"",""0"""}, ShiftJis)
+        Dim csv As String = BookFile("""01"",""net"",""7100000"",""LSB"",""0"",""10"",""0"",""0""")
         Using f As Form1 = Ui.Open()
             Ui.ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
             Dim t As Timer = Ui.Answer(answerForm:=Sub(d) CType(If(d.CancelButton, d.AcceptButton), IButtonControl).PerformClick())
