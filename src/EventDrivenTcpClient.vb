@@ -49,7 +49,7 @@ Public Class EventDrivenTcpClient
 
     Public Function isConnected()
 
-        ' Set only by connect and disconnect, so a remote close leaves it True.
+        ' Set by connect and disconnect, and cleared when the remote side closes the connection.
         Return bConnected
 
     End Function
@@ -114,10 +114,16 @@ Public Class EventDrivenTcpClient
             ' fire dataRecievedEvent
             RaiseEvent dataReceived(szData)
 
+        Else
+            ' Zero bytes, or a failed read, means the remote side closed the connection: this end
+            ' is closed too and no read is started again.
+            objClient.Close()
+            bConnected = False
+            Return
         End If
         Try
-            ' Re-armed after every pass, including failed and zero-byte reads. Each read asks for
-            ' at most 255 bytes into the 256-element buffer.
+            ' Re-armed after every pass that read data. Each read asks for at most 255 bytes into
+            ' the 256-element buffer.
             objClient.GetStream().BeginRead(byReadBuffer, 0, BYTES_TO_READ, _
                                             AddressOf doRead, Nothing)
         Catch e As Exception

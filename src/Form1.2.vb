@@ -871,7 +871,7 @@ nextloop:
 
 
         Dim pos As Integer = str.IndexOf(";")
-        Do While pos > 0
+        Do While pos >= 0
 
             Dim msg As String = str.Substring(0, pos + 1)
             str = str.Substring(pos + 1)

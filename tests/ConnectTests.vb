@@ -31,12 +31,16 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
-    Public Sub ConnectByIpFillsThePanelAndDisconnectDisablesIt()
+    Public Sub ConnectByIpFillsThePanelFollowsRepliesTillTheRadioClosesAndDisconnectDisablesIt()
         Using radio As New Radio()
             SetRadio(radio)
             Dim f As Form1 = Ui.Connected(radio)
             Try
                 AssertPanelFollows(f)
+                f.TcpClient_dataReceived(";FA007200000;")
+                Assert.Equal(7200000D, f.nudVFOA.Value)
+                radio.Dispose()
+                Assert.True(Ui.Pump(Function() Not f.EventDrivenTcpClient1.isConnected()))
                 f.btnConn.PerformClick()
                 Assert.Equal("CONN", f.btnConn.Text)
                 Assert.False(f.Panel1.Enabled)
