@@ -62,7 +62,8 @@ Partial Public Class Form1
 
         Dim RdInitFile As IO.StreamReader = Nothing
         ' The ini file is read from the executable's folder, the same path the save menu writes
-        ' to.
+        ' to. Until it has been saved once there is none, and the defaults above stay.
+        If Not IO.File.Exists(ExeFileLocation + InitFileName) Then Return
         RdInitFile = New IO.StreamReader(ExeFileLocation + InitFileName)
         Dim strInput As String = ""
         Dim pos As Integer

@@ -50,10 +50,12 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub SaveIniFileWritesTheBoxesAndTheSizeThatANewWindowReadsBack()
+    Public Sub SaveIniFileFromAStartWithNoIniWritesTheBoxesAndTheSizeThatANewWindowReadsBack()
         WithIni(Nothing,
             Sub()
+                File.Delete(IniPath)
                 Using f As Form1 = Ui.Open()
+                    f.txbIP.Text = "127.0.0.1"
                     f.txbPort.Text = "50002"
                     f.txbCOM.Text = "/tmp/rfp991/com"
                     f.cbBR.Text = "9600"
