@@ -849,10 +849,10 @@ Partial Public Class Form1
     Private Sub FreqBookFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FreqBookFToolStripMenuItem.Click
 
         Try
-            dt.Clear()
             OpenFileDialog1.Filter = "CSV file(*.csv;*.txt)|*.csv;*.txt"
             'ダイアログを表示する
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+                dt.Clear()
                 Dim fpath As String = Path.GetDirectoryName(OpenFileDialog1.FileName)
                 Dim fname As String = Path.GetFileName(OpenFileDialog1.FileName)
 
@@ -865,9 +865,9 @@ Partial Public Class Form1
                 FreqBookFileName = OpenFileDialog1.FileName
 
                 objAdapter.Fill(dt)
+                MsgBox("周波数帳を正常に取り込みました")
+                FillBookSelectItems()
             End If
-            MsgBox("周波数帳を正常に取り込みました")
-            FillBookSelectItems()
         Catch ex As Exception
             MsgBox("周波数帳の取り込みを失敗しました" & vbCrLf & ex.Message)
         End Try

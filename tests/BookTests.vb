@@ -77,16 +77,17 @@ Public Class BookTests
     End Sub
 
     <Fact>
-    Public Sub AppendToALoadedBookEmptiedByACancelledLoadAddsTheRowUnderItsColumns()
-        Dim csv As String = BookFile("""01"",""net"",""7100000"",""LSB"",""0"",""10"",""0"",""0""")
+    Public Sub AppendToALoadedBookWithNoRowsAddsTheRowUnderItsColumnsAndACancelledLoadKeepsIt()
+        Dim csv As String = BookFile()
         Using f As Form1 = Ui.Open()
             Ui.ThroughDialog(f.OpenFileDialog1, f.FreqBookFToolStripMenuItem, csv)
-            Dim t As Timer = Ui.Answer(answerForm:=Sub(d) CType(If(d.CancelButton, d.AcceptButton), IButtonControl).PerformClick())
-            f.FreqBookFToolStripMenuItem.PerformClick()
-            t.Stop()
-            Assert.Equal(0, f.dt.Rows.Count)
             f.nudVFOA.Value = 14074000
             f.AppendAToolStripMenuItem.PerformClick()
+            Dim seen As New List(Of String)
+            Dim t As Timer = Ui.Answer(seen, Sub(d) CType(If(d.CancelButton, d.AcceptButton), IButtonControl).PerformClick())
+            f.FreqBookFToolStripMenuItem.PerformClick()
+            t.Stop()
+            Assert.Single(seen)
             Assert.Equal(8, f.dt.Columns.Count)
             Assert.Equal("14074000", f.dt.Rows.Cast(Of DataRow)().Single()("Freq"))
         End Using
