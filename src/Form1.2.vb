@@ -216,14 +216,14 @@ nextloop:
         ElseIf cbMode.Text = "LSB" Or cbMode.Text = "USB" Or cbMode.Text = "RTTY-L" Or cbMode.Text = "RTTY-U" Then
             cbStep.Text = "100Hz"
 
-        ElseIf cbMode.Text = "DATA-LSB" Or cbMode.Text = "DATA-LSB" Then
+        ElseIf cbMode.Text = "DATA-L" Or cbMode.Text = "DATA-USB" Then
             cbStep.Text = "100kHz"
 
         ElseIf cbMode.Text = "FM" Or cbMode.Text = "FM-N" Or cbMode.Text = "C4FM" Then
             cbStep.Text = "5kHz"
 
         Else
-            ' Any mode text not matched above, such as AM or DATA-USB, gets a 1kHz step.
+            ' Any mode text not matched above, such as AM or DATA-FM, gets a 1kHz step.
             cbStep.Text = "1kHz"
         End If
     End Sub

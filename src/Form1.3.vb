@@ -550,6 +550,14 @@ Partial Public Class Form1
     Private Sub cbAGCauto_CheckedChanged(sender As Object, e As EventArgs) Handles cbAGCauto.CheckedChanged
         If cbAGCauto.Checked Then
             SendCmdValue("GT04")
+        ElseIf rbOFF.Checked Then
+            SendCmdValue("GT00")
+        ElseIf rbFSAT.Checked Then
+            SendCmdValue("GT01")
+        ElseIf rbMID.Checked Then
+            SendCmdValue("GT02")
+        ElseIf rbSLOW.Checked Then
+            SendCmdValue("GT03")
         End If
     End Sub
 
@@ -591,19 +599,21 @@ Partial Public Class Form1
 
     Private Sub SetClarifier(delta As Integer)
         Clarifire += delta
+        ' A change past the limit moves the offset only as far as the limit.
         If Clarifire > 9999 Then
+            delta -= Clarifire - 9999
             Clarifire = 9999
         ElseIf Clarifire < -9999 Then
+            delta -= Clarifire + 9999
             Clarifire = -9999
-        Else
-            txbClar.Text = Clarifire.ToString("n0")
-            If delta > 0 Then
-                SendCmdValue("RU", delta, 4)
-            Else
-                SendCmdValue("RD", -1 * delta, 4)
-            End If
-            nudClar.Value = 0
         End If
+        txbClar.Text = Clarifire.ToString("n0")
+        If delta > 0 Then
+            SendCmdValue("RU", delta, 4)
+        Else
+            SendCmdValue("RD", -1 * delta, 4)
+        End If
+        nudClar.Value = 0
     End Sub
 
     Private Sub nudClar_ValueChanged(sender As Object, e As EventArgs) Handles nudClar.ValueChanged
@@ -621,7 +631,7 @@ Partial Public Class Form1
                     Dim num As Integer
                     Dim delta As Integer
 
-                    num = Int32.Parse(txbClar.Text)
+                    num = Int32.Parse(txbClar.Text, Globalization.NumberStyles.Number)
                     delta = num - Clarifire
                     Debug.Print("delta = " & delta.ToString)
                     SetClarifier(delta)

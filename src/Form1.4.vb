@@ -72,10 +72,11 @@ Partial Public Class Form1
                 dt.Columns(0).Caption = "Order"
                 dt.Columns(1).Caption = "Name"
                 dt.Columns(2).Caption = "Freq"
-                dt.Columns(3).Caption = "SQL"
-                dt.Columns(4).Caption = "Width"
-                dt.Columns(5).Caption = "Narrow"
-                dt.Columns(6).Caption = "PreAMP"
+                dt.Columns(3).Caption = "Mode"
+                dt.Columns(4).Caption = "SQL"
+                dt.Columns(5).Caption = "Width"
+                dt.Columns(6).Caption = "Narrow"
+                dt.Columns(7).Caption = "PreAMP"
             End If
             ' Only success is announced; failure was already shown inside DataTableToCsv.
             If DataTableToCsv(dt, SaveFileDialog1.FileName, True) Then

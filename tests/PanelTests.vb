@@ -192,16 +192,14 @@ Public Class PanelTests
                 f.SyncSToolStripMenuItem.PerformClick()
                 Assert.True(Ui.Pump(Function() f.txbRx.Text.Contains("  IF001007074000-0300")))
                 Assert.Equal("-300", f.txbClar.Text)
-                f.txbClar.Text = "10000"
+                f.txbClar.Text = "-10000"
                 Ui.Raise(f.txbClar, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                Assert.Equal("-9,999", f.txbClar.Text)
                 f.btnClear.PerformClick()
                 Assert.Equal("0", f.txbClar.Text)
                 f.cbRIT.Checked = True
                 f.cbXIT.Checked = True
-                Ui.Receives(radio, "RC", "RT1", "XT1")
-                SyncLock radio.Log
-                    Assert.DoesNotContain(radio.Log, Function(c) c.StartsWith("RU1"))
-                End SyncLock
+                Ui.Receives(radio, "RD9699", "RC", "RT1", "XT1")
                 Assert.Equal(0, radio.Clarifier)
             End Sub)
     End Sub
