@@ -111,7 +111,7 @@ Public Class EventDrivenTcpClient
 
             ' convert data into string
             Dim szData As String = Encoding.ASCII.GetString(byReadBuffer, 0, iBytesRead)
-            ' fire dataRecievedEvent
+            ' fire dataReceived
             RaiseEvent dataReceived(szData)
 
         Else

@@ -36,7 +36,7 @@ Partial Public Class Form1
     REM PL000～070
     REM
 
-    Dim Clarifire As Integer = 0
+    Dim Clarifier As Integer = 0
     Dim bConn As Boolean = False
     Dim intPortNum As Integer = 54321
     Dim serverIPaddress As String = "192.168.0.17"
@@ -166,7 +166,7 @@ nextloop:
 
         ' The client raises this event off the UI thread. Invoke runs AddLine on the UI thread and
         ' blocks until it finishes.
-        Dim del As dataRecievedDelegate = New dataRecievedDelegate(AddressOf Me.AddLine)
+        Dim del As dataReceivedDelegate = New dataReceivedDelegate(AddressOf Me.AddLine)
         ' this executes on the main thread.
         Me.Invoke(del, dataStr)
 
@@ -341,9 +341,9 @@ nextloop:
     Private Sub btnA2M_Click(sender As System.Object, e As System.EventArgs) Handles btnA2M.Click
         ' This "<value>Hz <mode>" text is the format that GetFrequencyMode parses back in
         ' btnM2A_Click.
-        Dim aaaa As String = nudVFOA.Value.ToString() + "Hz " + cbMode.Text
-        cbMemory.Items.Add(aaaa)
-        cbMemory.Text = aaaa
+        Dim memoryEntry As String = nudVFOA.Value.ToString() + "Hz " + cbMode.Text
+        cbMemory.Items.Add(memoryEntry)
+        cbMemory.Text = memoryEntry
 
     End Sub
 
@@ -437,21 +437,21 @@ nextloop:
             Exit Sub
         End If
 
-        Dim wrFile As StreamReader
-        wrFile = New StreamReader(OpenFileDialog1.FileName)
+        Dim rdFile As StreamReader
+        rdFile = New StreamReader(OpenFileDialog1.FileName)
         Dim item As String
 
         ' The file's line order becomes the item order, and so sets each band's BS code.
         cbBandSelect.Items.Clear()
         Do
-            item = wrFile.ReadLine()
+            item = rdFile.ReadLine()
             If IsNothing(item) Then
                 Exit Do
             End If
             cbBandSelect.Items.Add(item)
 
         Loop
-        wrFile.Close()
+        rdFile.Close()
 
     End Sub
 
@@ -530,7 +530,7 @@ nextloop:
 
                 Dim ClarValue As Integer = Integer.Parse(ClarString)
                 txbClar.Text = ClarValue.ToString("n0")
-                Clarifire = ClarValue
+                Clarifier = ClarValue
 
                 If ClarEnable = "1" Then
                     cbRIT.Checked = True

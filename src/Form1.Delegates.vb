@@ -12,7 +12,7 @@ Partial Public Class Form1
     ''' cannot be passed where the other is declared, and merging them means changing every place
     ''' that names the removed one.
     ''' </summary>
-    Public Delegate Sub dataRecievedDelegate(ByVal str As String)
+    Public Delegate Sub dataReceivedDelegate(ByVal str As String)
     Public Delegate Sub SerialRecvDelegate(ByVal str As String)
 
 #Enable Warning BC42016 ' AxRFP991 の型の暗黙的な変換 'Object' から 'String'。

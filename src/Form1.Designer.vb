@@ -24,7 +24,7 @@ Partial Class Form1
         Me.cbAGCauto = New System.Windows.Forms.CheckBox()
         Me.rbSLOW = New System.Windows.Forms.RadioButton()
         Me.rbMID = New System.Windows.Forms.RadioButton()
-        Me.rbFSAT = New System.Windows.Forms.RadioButton()
+        Me.rbFAST = New System.Windows.Forms.RadioButton()
         Me.rbOFF = New System.Windows.Forms.RadioButton()
         Me.nudProc = New System.Windows.Forms.NumericUpDown()
         Me.cbNotch = New System.Windows.Forms.CheckBox()
@@ -67,7 +67,7 @@ Partial Class Form1
         Me.cbStep = New System.Windows.Forms.ComboBox()
         Me.cbMode = New System.Windows.Forms.ComboBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.ExitxToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FileFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LoadLToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FreqBookFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BANDDataBToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -76,7 +76,7 @@ Partial Class Form1
         Me.FreqBookBToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitXToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.EditEToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BookKToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AppendAToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditEToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.cbBookSelect = New System.Windows.Forms.ToolStripComboBox()
@@ -374,7 +374,7 @@ Partial Class Form1
         Me.GroupBox2.Controls.Add(Me.cbAGCauto)
         Me.GroupBox2.Controls.Add(Me.rbSLOW)
         Me.GroupBox2.Controls.Add(Me.rbMID)
-        Me.GroupBox2.Controls.Add(Me.rbFSAT)
+        Me.GroupBox2.Controls.Add(Me.rbFAST)
         Me.GroupBox2.Controls.Add(Me.rbOFF)
         Me.GroupBox2.Location = New System.Drawing.Point(603, 9)
         Me.GroupBox2.Name = "GroupBox2"
@@ -415,16 +415,16 @@ Partial Class Form1
         Me.rbMID.Text = "MID"
         Me.rbMID.UseVisualStyleBackColor = True
         '
-        'rbFSAT
+        'rbFAST
         '
-        Me.rbFSAT.AutoSize = True
-        Me.rbFSAT.Location = New System.Drawing.Point(6, 28)
-        Me.rbFSAT.Name = "rbFSAT"
-        Me.rbFSAT.Size = New System.Drawing.Size(52, 16)
-        Me.rbFSAT.TabIndex = 1
-        Me.rbFSAT.TabStop = True
-        Me.rbFSAT.Text = "FAST"
-        Me.rbFSAT.UseVisualStyleBackColor = True
+        Me.rbFAST.AutoSize = True
+        Me.rbFAST.Location = New System.Drawing.Point(6, 28)
+        Me.rbFAST.Name = "rbFAST"
+        Me.rbFAST.Size = New System.Drawing.Size(52, 16)
+        Me.rbFAST.TabIndex = 1
+        Me.rbFAST.TabStop = True
+        Me.rbFAST.Text = "FAST"
+        Me.rbFAST.UseVisualStyleBackColor = True
         '
         'rbOFF
         '
@@ -835,19 +835,19 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExitxToolStripMenuItem, Me.EditEToolStripMenuItem, Me.ConfigCToolStripMenuItem, Me.BANDBToolStripMenuItem, Me.SyncSToolStripMenuItem, Me.HelpHToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileFToolStripMenuItem, Me.BookKToolStripMenuItem, Me.ConfigCToolStripMenuItem, Me.BANDBToolStripMenuItem, Me.SyncSToolStripMenuItem, Me.HelpHToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(694, 24)
         Me.MenuStrip1.TabIndex = 1
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'ExitxToolStripMenuItem
+        'FileFToolStripMenuItem
         '
-        Me.ExitxToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LoadLToolStripMenuItem, Me.SaveSToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitXToolStripMenuItem1})
-        Me.ExitxToolStripMenuItem.Name = "ExitxToolStripMenuItem"
-        Me.ExitxToolStripMenuItem.Size = New System.Drawing.Size(51, 20)
-        Me.ExitxToolStripMenuItem.Text = "File(&F)"
+        Me.FileFToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LoadLToolStripMenuItem, Me.SaveSToolStripMenuItem, Me.ToolStripMenuItem1, Me.ExitXToolStripMenuItem1})
+        Me.FileFToolStripMenuItem.Name = "FileFToolStripMenuItem"
+        Me.FileFToolStripMenuItem.Size = New System.Drawing.Size(51, 20)
+        Me.FileFToolStripMenuItem.Text = "File(&F)"
         '
         'LoadLToolStripMenuItem
         '
@@ -898,12 +898,12 @@ Partial Class Form1
         Me.ExitXToolStripMenuItem1.Size = New System.Drawing.Size(114, 22)
         Me.ExitXToolStripMenuItem1.Text = "Exit(&X)"
         '
-        'EditEToolStripMenuItem
+        'BookKToolStripMenuItem
         '
-        Me.EditEToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AppendAToolStripMenuItem, Me.EditEToolStripMenuItem1, Me.cbBookSelect})
-        Me.EditEToolStripMenuItem.Name = "EditEToolStripMenuItem"
-        Me.EditEToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
-        Me.EditEToolStripMenuItem.Text = "Book(&K)"
+        Me.BookKToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AppendAToolStripMenuItem, Me.EditEToolStripMenuItem1, Me.cbBookSelect})
+        Me.BookKToolStripMenuItem.Name = "BookKToolStripMenuItem"
+        Me.BookKToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
+        Me.BookKToolStripMenuItem.Text = "Book(&K)"
         '
         'AppendAToolStripMenuItem
         '

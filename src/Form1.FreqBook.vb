@@ -132,11 +132,11 @@ Partial Public Class Form1
 
     ' 周波数帳の実行
     Private Sub ExecQSY(idx As Integer)
-        Dim sw As String = ""
+        Dim cell As String = ""
         Try
-            sw = dt.Rows(idx).Item(2)
+            cell = dt.Rows(idx).Item(2)
             Dim iFreq As Integer
-            If sw.Length > 0 Then
+            If cell.Length > 0 Then
                 iFreq = Integer.Parse(dt.Rows(idx).Item(2))
                 ' Accepted range is 30000 to 470000000 Hz; a value that is not an integer throws
                 ' and is reported by the handler below.
@@ -168,26 +168,26 @@ Partial Public Class Form1
             cbMode.Text = enumMode(j)  ' 周波数モード
             nudVFOA.Value = iFreq   ' 周波数
 
-            sw = dt.Rows(idx).Item(4)   ' スケルチレベル
+            cell = dt.Rows(idx).Item(4)   ' スケルチレベル
             ' An empty field, or a value outside 0 to 100, leaves the current squelch level
             ' unchanged.
-            If sw.Length > 0 Then
+            If cell.Length > 0 Then
                 Dim sql As Integer = Integer.Parse(dt.Rows(idx).Item(4))
                 If sql >= 0 And sql <= 100 Then
                     nudSQlevel.Value = sql
                 End If
             End If
 
-            sw = dt.Rows(idx).Item(5)   ' 400Hz帯域幅
-            If sw.Length > 0 Then
+            cell = dt.Rows(idx).Item(5)   ' 400Hz帯域幅
+            If cell.Length > 0 Then
                 Dim rbw As Integer = Integer.Parse(dt.Rows(idx).Item(5))
                 If rbw >= 0 And rbw <= 21 Then
                     nudWidth.Value = rbw
                 End If
             End If
 
-            sw = dt.Rows(idx).Item(6)   ' NBT狭帯域指定
-            If sw.Length > 0 Then
+            cell = dt.Rows(idx).Item(6)   ' NBT狭帯域指定
+            If cell.Length > 0 Then
                 Dim nbt As Integer = Integer.Parse(dt.Rows(idx).Item(6))    ' NBT狭帯域指定
                 ' Any value other than 1 clears the narrow setting.
                 If nbt = 1 Then
@@ -197,8 +197,8 @@ Partial Public Class Form1
                 End If
             End If
 
-            sw = dt.Rows(idx).Item(7)   ' プリアンプ
-            If sw.Length > 0 Then
+            cell = dt.Rows(idx).Item(7)   ' プリアンプ
+            If cell.Length > 0 Then
                 Dim amp As Integer = Integer.Parse(dt.Rows(idx).Item(7))    ' ampプリアンプ
                 ' Values other than 0, 1 and 2 leave the preamp selection as it was.
                 If amp = 0 Then

@@ -4,7 +4,7 @@ Partial Public Class Form1
     Friend WithEvents Panel1 As Panel
     Friend WithEvents cbMode As ComboBox
     Friend WithEvents MenuStrip1 As MenuStrip
-    Friend WithEvents ExitxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FileFToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents StatusStrip1 As StatusStrip
     Friend WithEvents Panel2 As Panel
     Friend WithEvents Label3 As Label
@@ -22,7 +22,7 @@ Partial Public Class Form1
     Friend WithEvents SaveSToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
     Friend WithEvents ExitXToolStripMenuItem1 As ToolStripMenuItem
-    Friend WithEvents EditEToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BookKToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ConfigCToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ResizeMenu As ToolStripMenuItem
     Friend WithEvents BANDBToolStripMenuItem As ToolStripMenuItem

@@ -19,7 +19,7 @@ Partial Class Form1
     Friend WithEvents cbAGCauto As System.Windows.Forms.CheckBox
     Friend WithEvents rbSLOW As System.Windows.Forms.RadioButton
     Friend WithEvents rbMID As System.Windows.Forms.RadioButton
-    Friend WithEvents rbFSAT As System.Windows.Forms.RadioButton
+    Friend WithEvents rbFAST As System.Windows.Forms.RadioButton
     Friend WithEvents rbOFF As System.Windows.Forms.RadioButton
     Friend WithEvents nudAPF As System.Windows.Forms.NumericUpDown
     Friend WithEvents cbAPF As System.Windows.Forms.CheckBox

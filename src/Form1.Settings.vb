@@ -289,7 +289,7 @@ Partial Public Class Form1
                     rbOFF.Checked = True
                     cbAGCauto.Checked = False
                 ElseIf buf = "1" Then
-                    rbFSAT.Checked = True
+                    rbFAST.Checked = True
                     cbAGCauto.Checked = False
                 ElseIf buf = "2" Then
                     rbMID.Checked = True
@@ -299,7 +299,7 @@ Partial Public Class Form1
                     cbAGCauto.Checked = False
 
                 ElseIf buf = "4" Then
-                    rbFSAT.Checked = True
+                    rbFAST.Checked = True
                     cbAGCauto.Checked = True
                 ElseIf buf = "5" Then
                     rbMID.Checked = True
@@ -529,8 +529,8 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub rbFSAT_CheckedChanged(sender As Object, e As EventArgs) Handles rbFSAT.CheckedChanged
-        If rbFSAT.Checked Then
+    Private Sub rbFAST_CheckedChanged(sender As Object, e As EventArgs) Handles rbFAST.CheckedChanged
+        If rbFAST.Checked Then
             SendCmdValue("GT01")
         End If
     End Sub
@@ -552,7 +552,7 @@ Partial Public Class Form1
             SendCmdValue("GT04")
         ElseIf rbOFF.Checked Then
             SendCmdValue("GT00")
-        ElseIf rbFSAT.Checked Then
+        ElseIf rbFAST.Checked Then
             SendCmdValue("GT01")
         ElseIf rbMID.Checked Then
             SendCmdValue("GT02")
@@ -585,7 +585,7 @@ Partial Public Class Form1
 
     Private Sub btnClear_Click(sender As Object, e As EventArgs) Handles btnClear.Click
         txbClar.Text = "0"
-        Clarifire = 0
+        Clarifier = 0
         SendCmdValue("RC")
     End Sub
 
@@ -598,16 +598,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub SetClarifier(delta As Integer)
-        Clarifire += delta
+        Clarifier += delta
         ' A change past the limit moves the offset only as far as the limit.
-        If Clarifire > 9999 Then
-            delta -= Clarifire - 9999
-            Clarifire = 9999
-        ElseIf Clarifire < -9999 Then
-            delta -= Clarifire + 9999
-            Clarifire = -9999
+        If Clarifier > 9999 Then
+            delta -= Clarifier - 9999
+            Clarifier = 9999
+        ElseIf Clarifier < -9999 Then
+            delta -= Clarifier + 9999
+            Clarifier = -9999
         End If
-        txbClar.Text = Clarifire.ToString("n0")
+        txbClar.Text = Clarifier.ToString("n0")
         If delta > 0 Then
             SendCmdValue("RU", delta, 4)
         Else
@@ -632,7 +632,7 @@ Partial Public Class Form1
                     Dim delta As Integer
 
                     num = Int32.Parse(txbClar.Text, Globalization.NumberStyles.Number)
-                    delta = num - Clarifire
+                    delta = num - Clarifier
                     Debug.Print("delta = " & delta.ToString)
                     SetClarifier(delta)
                 Catch ex As Exception

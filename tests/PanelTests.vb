@@ -132,7 +132,7 @@ Public Class PanelTests
                 f.nudNotch.Value = 150
                 f.cbAutoNotch.Checked = True
                 f.rbOFF.Checked = True
-                f.rbFSAT.Checked = True
+                f.rbFAST.Checked = True
                 f.rbSLOW.Checked = True
                 f.rbMID.Checked = True
                 f.cbAGCauto.Checked = True
