@@ -55,8 +55,7 @@ Partial Public Class Form1
 
         ' この呼び出しは、Windows フォーム デザイナで必要です。
         InitializeComponent()
-        Dim dbgStr As String = "progarm started: " + Now.ToString()
-        Debug.Print(dbgStr)
+        Debug.Print("progarm started: " + Now.ToString())
 
         ExeFileLocation = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
@@ -277,17 +276,13 @@ nextloop:
     Private Sub nudVFOA_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudVFOA.ValueChanged
         Dim valNum As Integer = Convert.ToInt32(nudVFOA.Value)
         ' The frequency is zero-padded to nine digits: 7074000 Hz becomes "FA007074000;".
-        Dim sendStr As String = "FA" + valNum.ToString("d9") + ";"
-
-        SendPortStr(sendStr)
+        SendPortStr("FA" + valNum.ToString("d9") + ";")
 
     End Sub
 
     Private Sub nudVFOB_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudVFOB.ValueChanged
         Dim valNum As Integer = Convert.ToInt32(nudVFOB.Value)
-        Dim sendStr As String = "FB" + valNum.ToString("d9") + ";"
-
-        SendPortStr(sendStr)
+        SendPortStr("FB" + valNum.ToString("d9") + ";")
     End Sub
 
 
@@ -313,22 +308,19 @@ nextloop:
         ' The mode code is the list index plus one, written as one hex digit: "CW" at index 2
         ' sends "MD03;" and "AM-N" at index 12 sends "MD0D;". Text not in the list leaves cnt at
         ' 14 and sends "MD0F;".
-        Dim sendStr As String = "MD0" + HexDigit(cnt + 1) + ";"
-        SendPortStr(sendStr)
+        SendPortStr("MD0" + HexDigit(cnt + 1) + ";")
 
         SetStepByMode()
 
     End Sub
 
     Private Sub btnVFOA_Click(sender As System.Object, e As System.EventArgs) Handles btnVFOA.Click
-        Dim sendStr As String = "AB;"
-        SendPortStr(sendStr)
+        SendPortStr("AB;")
         StatusQuery()
     End Sub
 
     Private Sub btnVFOB_Click(sender As System.Object, e As System.EventArgs) Handles btnVFOB.Click
-        Dim sendStr As String = "SV;"
-        SendPortStr(sendStr)
+        SendPortStr("SV;")
         StatusQuery()
     End Sub
     ''' <summary>
@@ -394,18 +386,14 @@ nextloop:
     End Sub
 
     Private Sub btnXMIT_Click(sender As System.Object, e As System.EventArgs) Handles btnXMIT.Click
-        Dim sendStr As String
-
         ' Transmit state is held in the button colour: red while transmitting. XMIT chooses which
         ' meter reply MeterDraw uses.
         If btnXMIT.ForeColor = Color.Red Then
-            sendStr = "MX0;"
-            SendPortStr(sendStr)
+            SendPortStr("MX0;")
             btnXMIT.ForeColor = Color.Black
             XMIT = False
         Else
-            sendStr = "MX1;"
-            SendPortStr(sendStr)
+            SendPortStr("MX1;")
             btnXMIT.ForeColor = Color.Red
             XMIT = True
         End If
@@ -423,11 +411,8 @@ nextloop:
         ' The band code is the item's position in two digits: the third item sends "BS02;". Text
         ' not in the list leaves cnt equal to Items.Count. The FA; query that follows reads back
         ' the frequency after the band change.
-        Dim sendStr As String = "BS" + cnt.ToString("d2") + ";"
-        SendPortStr(sendStr)
-
-        sendStr = "FA;"
-        SendPortStr(sendStr)
+        SendPortStr("BS" + cnt.ToString("d2") + ";")
+        SendPortStr("FA;")
 
     End Sub
 
@@ -437,8 +422,7 @@ nextloop:
             Exit Sub
         End If
 
-        Dim rdFile As StreamReader
-        rdFile = New StreamReader(OpenFileDialog1.FileName)
+        Dim rdFile As New StreamReader(OpenFileDialog1.FileName)
         Dim item As String
 
         ' The file's line order becomes the item order, and so sets each band's BS code.
@@ -461,8 +445,7 @@ nextloop:
 
             ExeFileLocation = IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
-            Dim wrInitFile As StreamWriter = Nothing
-            wrInitFile = New StreamWriter(ExeFileLocation + InitFileName, False)
+            Dim wrInitFile As New StreamWriter(ExeFileLocation + InitFileName, False)
 
 
 
@@ -489,15 +472,15 @@ nextloop:
                 wrInitFile.Write("[Step]:" + cbStep.Text + vbNewLine)
             End If
 
-            wrInitFile.Write("[Width]:" + (Me.Width).ToString() + vbNewLine)
-            wrInitFile.Write("[Height]:" + (Me.Size.Height).ToString() + vbNewLine)
+            wrInitFile.Write("[Width]:" + Me.Width.ToString() + vbNewLine)
+            wrInitFile.Write("[Height]:" + Me.Size.Height.ToString() + vbNewLine)
 
 
             wrInitFile.Close()
 
             MsgBox("正常に、Initファイルに構成情報を書き出しました")
         Catch ex As Exception
-            MsgBox(("Initファイルに構成情報を書き出し中にエラーが発生しました" + vbNewLine + ex.Message))
+            MsgBox("Initファイルに構成情報を書き出し中にエラーが発生しました" + vbNewLine + ex.Message)
         End Try
 
     End Sub
@@ -523,7 +506,6 @@ nextloop:
                 ' 20 the flag shown in cbXIT. A reply shorter than 21 characters from "IF" throws in
                 ' Substring, and the catch then returns False with the controls unchanged.
                 str = str.Substring(pos)
-                Dim reservedSpace = str.Substring(14)
                 Dim ClarString = str.Substring(14, 5)
                 Dim ClarEnable = str.Substring(19, 1)
                 Dim xmitState = str.Substring(20, 1)
@@ -573,9 +555,7 @@ nextloop:
                         ' digits: "RM0012;" gives "012", so the bar shows 12. A value outside
                         ' MeterBar's Minimum to Maximum throws, and the catch returns False with
                         ' the bar unchanged.
-                        Dim tmp As String = str.Substring(pos + 3, 3)
-                        Dim Q As Integer = Integer.Parse(tmp)
-                        MeterBar.Value = Q
+                        MeterBar.Value = Integer.Parse(str.Substring(pos + 3, 3))
                     Else
                         MeterBar.Value = 0
                     End If
@@ -586,9 +566,7 @@ nextloop:
                 Dim pos As Integer = str.IndexOf("SM")
                 If pos >= 0 Then
                     If cbS.Checked Then
-                        Dim tmp As String = str.Substring(pos + 3, 3)
-                        Dim Q As Integer = Integer.Parse(tmp)
-                        MeterBar.Value = Q
+                        MeterBar.Value = Integer.Parse(str.Substring(pos + 3, 3))
                     Else
                         MeterBar.Value = 0
                     End If
@@ -671,19 +649,14 @@ nextloop:
     End Sub
 
     Private Sub btnSPLIT_Click_1(sender As System.Object, e As System.EventArgs) Handles btnSPLIT.Click
-        Dim sendStr As String
         ' This handler leaves the button colour unchanged; the FT; query after it asks the radio
         ' for the resulting state.
         If btnSPLIT.ForeColor = Color.Red Then
-            sendStr = "FT2;"
-            SendPortStr(sendStr)
+            SendPortStr("FT2;")
         ElseIf btnSPLIT.ForeColor <> Color.Red Then
-            sendStr = "FT3;"
-            SendPortStr(sendStr)
+            SendPortStr("FT3;")
         End If
-        sendStr = "FT;"
-        SendPortStr(sendStr)
-
+        SendPortStr("FT;")
     End Sub
 
 
@@ -694,47 +667,36 @@ nextloop:
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btnVOX_Click(sender As System.Object, e As System.EventArgs) Handles btnVOX.Click
-        Dim sendStr As String
         If btnVOX.ForeColor = Color.Red Then
             btnVOX.ForeColor = Color.Black
-            sendStr = "VX0;"
-            SendPortStr(sendStr)
+            SendPortStr("VX0;")
         ElseIf btnVOX.ForeColor <> Color.Red Then
             btnVOX.ForeColor = Color.Red
-            sendStr = "VX1;"
-            SendPortStr(sendStr)
+            SendPortStr("VX1;")
         End If
     End Sub
 
     Private Sub btnBKIN_Click(sender As System.Object, e As System.EventArgs) Handles btnBKIN.Click
-        Dim sendStr As String
         If btnBKIN.ForeColor = Color.Red Then
             btnBKIN.ForeColor = Color.Black
-            sendStr = "BI0;"
-            SendPortStr(sendStr)
-
+            SendPortStr("BI0;")
         ElseIf btnBKIN.ForeColor <> Color.Red Then
             btnBKIN.ForeColor = Color.Red
-            sendStr = "BI1;"
-            SendPortStr(sendStr)
+            SendPortStr("BI1;")
         End If
 
     End Sub
 
     Private Sub btnPOWER_Click(sender As System.Object, e As System.EventArgs) Handles btnPOWER.Click
-        Dim sendStr As String
         If btnPOWER.ForeColor = Color.Red Then
-            sendStr = "PS0;"
-            SendPortStr(sendStr)
+            SendPortStr("PS0;")
             btnPOWER.ForeColor = Color.Black
         Else
-            sendStr = ";"
-            SendPortStr(sendStr)
+            SendPortStr(";")
             ' Sleep blocks the UI thread. Replies marshalled by Invoke wait, so they are processed
             ' only after this handler returns.
             System.Threading.Thread.Sleep(1100)
-            sendStr = "PS1;"
-            SendPortStr(sendStr)
+            SendPortStr("PS1;")
             System.Threading.Thread.Sleep(500)
             StatusQuery()
         End If
@@ -742,109 +704,43 @@ nextloop:
     End Sub
 
     Private Sub StatusQuery()
-        Dim sendStr As String
-
-        sendStr = "IF;"
-        SendPortStr(sendStr)
-
-        sendStr = "PS;"
-        SendPortStr(sendStr)
-
-        sendStr = "MD0;"
-        SendPortStr(sendStr)
-
-        sendStr = "FA;"
-        SendPortStr(sendStr)
-
-        sendStr = "FB;"
-        SendPortStr(sendStr)
-
-        sendStr = "VX;"
-        SendPortStr(sendStr)
-
-        sendStr = "BI;"
-        SendPortStr(sendStr)
-
-        sendStr = "FT;"
-        SendPortStr(sendStr)
-
-        sendStr = "AG0;"
-        SendPortStr(sendStr)
-
-        sendStr = "RG0;"
-        SendPortStr(sendStr)
-
-        sendStr = "PC;"
-        SendPortStr(sendStr)
-
-        sendStr = "MG;"
-        SendPortStr(sendStr)
-
-        sendStr = "SQ0;"
-        SendPortStr(sendStr)
-
-        sendStr = "IS0;"
-        SendPortStr(sendStr)
-
-        sendStr = "SH0;"
-        SendPortStr(sendStr)
-
-        sendStr = "RA0;"
-        SendPortStr(sendStr)
-
-        sendStr = "NA0;"
-        SendPortStr(sendStr)
-
-        sendStr = "CO00;"
-        SendPortStr(sendStr)
-
-        sendStr = "CO01;"
-        SendPortStr(sendStr)
-
-        sendStr = "CO02;"
-        SendPortStr(sendStr)
-
-        sendStr = "CO03;"
-        SendPortStr(sendStr)
+        SendPortStr("IF;")
+        SendPortStr("PS;")
+        SendPortStr("MD0;")
+        SendPortStr("FA;")
+        SendPortStr("FB;")
+        SendPortStr("VX;")
+        SendPortStr("BI;")
+        SendPortStr("FT;")
+        SendPortStr("AG0;")
+        SendPortStr("RG0;")
+        SendPortStr("PC;")
+        SendPortStr("MG;")
+        SendPortStr("SQ0;")
+        SendPortStr("IS0;")
+        SendPortStr("SH0;")
+        SendPortStr("RA0;")
+        SendPortStr("NA0;")
+        SendPortStr("CO00;")
+        SendPortStr("CO01;")
+        SendPortStr("CO02;")
+        SendPortStr("CO03;")
 
         ' This pause also runs on the UI thread, so replies to the queries above are handled only
         ' after StatusQuery returns.
         System.Threading.Thread.Sleep(200)
 
-        sendStr = "PR0;"
-        SendPortStr(sendStr)
-
-        sendStr = "PL;"
-        SendPortStr(sendStr)
-
-
-        sendStr = "NB0;"
-        SendPortStr(sendStr)
-
-        sendStr = "NL0;"
-        SendPortStr(sendStr)
-
-        sendStr = "NR0;"
-        SendPortStr(sendStr)
-
-        sendStr = "RL0;"
-        SendPortStr(sendStr)
-
-        sendStr = "BP00;"
-        SendPortStr(sendStr)
-
-        sendStr = "BP01;"
-        SendPortStr(sendStr)
-
-        sendStr = "GT0;"
-        SendPortStr(sendStr)
-
-        sendStr = "PA0;"
-        SendPortStr(sendStr)
-
-        sendStr = "BC0;"
-        SendPortStr(sendStr)
-
+        SendPortStr("PR0;")
+        SendPortStr("PL;")
+        SendPortStr("NB0;")
+        SendPortStr("NL0;")
+        SendPortStr("NR0;")
+        SendPortStr("RL0;")
+        SendPortStr("BP00;")
+        SendPortStr("BP01;")
+        SendPortStr("GT0;")
+        SendPortStr("PA0;")
+        SendPortStr("BC0;")
     End Sub
 
     Private Sub SyncSToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SyncSToolStripMenuItem.Click
@@ -883,8 +779,7 @@ nextloop:
             ' The log is trimmed from the front before it reaches MaxLength, keeping the text from
             ' position MaxLength / 2 onward.
             If txbRx.Text.Length > txbRx.MaxLength - 1000 Then
-                Dim strTmp As String = Mid(txbRx.Text, txbRx.MaxLength / 2, txbRx.Text.Length)
-                txbRx.Text = strTmp
+                txbRx.Text = Mid(txbRx.Text, txbRx.MaxLength / 2, txbRx.Text.Length)
             End If
             pos = str.IndexOf(";")
 

@@ -91,14 +91,14 @@ Partial Public Class Form1
         ' the schema that ExecQSY reads by index; a loaded or emptied book keeps its columns.
         If dt.Columns.Count = 0 Then
 
-            dt.Columns.Add("Order", System.Type.GetType("System.String"))
-            dt.Columns.Add("Name", System.Type.GetType("System.String"))
-            dt.Columns.Add("Freq", System.Type.GetType("System.String"))
-            dt.Columns.Add("Mode", System.Type.GetType("System.String"))
-            dt.Columns.Add("SQL", System.Type.GetType("System.String"))
-            dt.Columns.Add("Width", System.Type.GetType("System.String"))
-            dt.Columns.Add("Narrow", System.Type.GetType("System.String"))
-            dt.Columns.Add("PreAMP", System.Type.GetType("System.String"))
+            dt.Columns.Add("Order", GetType(String))
+            dt.Columns.Add("Name", GetType(String))
+            dt.Columns.Add("Freq", GetType(String))
+            dt.Columns.Add("Mode", GetType(String))
+            dt.Columns.Add("SQL", GetType(String))
+            dt.Columns.Add("Width", GetType(String))
+            dt.Columns.Add("Narrow", GetType(String))
+            dt.Columns.Add("PreAMP", GetType(String))
 
         End If
 
@@ -231,12 +231,11 @@ Partial Public Class Form1
         fPath = ExeFileLocation & "\" & Filename
 
         If IO.File.Exists(fPath) Then
-            Dim myProcess As System.Diagnostics.Process
             If Type.GetType("Mono.Runtime") Is Nothing Then
-                myProcess = System.Diagnostics.Process.Start(fPath)
+                System.Diagnostics.Process.Start(fPath)
             Else
                 ' Mono's shell execute opens no document: it is handed to the desktop's opener.
-                myProcess = System.Diagnostics.Process.Start("xdg-open", """" & fPath.Replace("\", "/") & """")
+                System.Diagnostics.Process.Start("xdg-open", """" & fPath.Replace("\", "/") & """")
             End If
         Else
             MsgBox(Filename & "が存在しません" & vbCrLf & fPath)
@@ -298,9 +297,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnZin_Click(sender As Object, e As EventArgs) Handles btnZin.Click
-        Dim sdStr As String
-        sdStr = "ZI;"
-        SendPortStr(sdStr)
+        SendPortStr("ZI;")
     End Sub
 
     Private Sub cbMemory_MouseDown(sender As Object, e As MouseEventArgs) Handles cbMemory.MouseDown
@@ -323,9 +320,7 @@ Partial Public Class Form1
 
     ' STOP
     Private Sub btnSTOP_Click(sender As Object, e As EventArgs) Handles btnSTOP.Click
-        Dim sdStr As String
-        sdStr = "PB00;"
-        SendPortStr(sdStr)
+        SendPortStr("PB00;")
     End Sub
 
     ' オートノッチのチェックボックス

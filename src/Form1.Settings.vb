@@ -618,10 +618,7 @@ Partial Public Class Form1
 
     Private Sub nudClar_ValueChanged(sender As Object, e As EventArgs) Handles nudClar.ValueChanged
         If nudClar.Value = 0 Then Return
-        Dim num As Integer
-
-        num = nudClar.Value
-        SetClarifier(num)
+        SetClarifier(nudClar.Value)
     End Sub
 
     Private Sub txbClar_KeyDown(sender As Object, e As KeyEventArgs) Handles txbClar.KeyDown
@@ -767,10 +764,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub cbRefresh_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbRefresh.SelectedIndexChanged
-        Dim num As Integer
         Try
-            num = Int32.Parse(cbRefresh.Text)
-            Timer1.Interval = num
+            Timer1.Interval = Int32.Parse(cbRefresh.Text)
         Catch ex As Exception
         End Try
     End Sub
