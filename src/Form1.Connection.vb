@@ -1,7 +1,5 @@
 Option Explicit On
 Imports System.IO
-Imports System.Xml.XPath
-Imports System.IO.Ports
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -193,7 +191,7 @@ nextloop:
     End Sub
 
     Private Sub CATport_DataReceived(sender As Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles CATport.DataReceived
-        Dim del As SerialRecvDelegate = New SerialRecvDelegate(AddressOf Me.AddLine)
+        Dim del As dataReceivedDelegate = New dataReceivedDelegate(AddressOf Me.AddLine)
         Try
 
             ' NewLine is ";" (set in btnConn_Click), so ReadLine strips the terminator. It is put

@@ -1,10 +1,5 @@
-Imports System.Runtime.InteropServices.Marshal
-Imports System.IO.Ports
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
-
-    'Windows フォーム デザイナーで必要です。
 
     '■ DataTable を CSV ファイルに書き込みする （ここではデータテーブル要素としてHeader使用想定）
     Public Function DataTableToCsv(ByVal dt As DataTable, _
@@ -273,7 +268,6 @@ Partial Public Class Form1
                 ElseIf rbMHz.Checked Then
                     d *= 1000000
                 End If
-                ' CInt rounds to the nearest integer, with halves going to the even value.
                 iFreq = CInt(d)
             Else
                 iFreq = Integer.Parse(txbFreq.Text)

@@ -1,6 +1,4 @@
 Imports System.IO
-Imports System.IO.Ports
-Imports System.Data
 Imports System.Data.OleDb
 
 Partial Public Class Form1

@@ -2,35 +2,14 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Enable and Disable are named aliases for True and False, so changing either constant flips
-    ''' every place that uses it.
-    ''' </summary>
     Private Const Enable As Boolean = True
     Private Const Disable As Boolean = False
 
-    ''' <summary>
-    ''' This field is not WithEvents, so Handles clauses cannot bind to it and its events must be
-    ''' attached with AddHandler. Because it is Public, code outside the form can replace it, which
-    ''' leaves any handlers still on the old client.
-    ''' </summary>
     Public EventDrivenTcpClient1 As EventDrivenTcpClient ' TCPclient
 
-    ''' <summary>
-    ''' A String field starts as Nothing, and the &amp; operator treats Nothing as an empty string
-    ''' when it appends.
-    ''' </summary>
     Private RxBufStr As String ' 受信データ
     Private Mode As String ' LSB, USB, FM, CW, AM
-    ''' <summary>
-    ''' An Integer tops out at 2,147,483,647, so a value held in Hz can reach about 2.147 GHz at
-    ''' most.
-    ''' </summary>
     Private Frequency As Integer ' 初期周波数　MHz
-    ''' <summary>
-    ''' A Byte holds only 0 to 255, so assigning a length of 256 or more raises OverflowException
-    ''' while integer overflow checks are on, which is the Visual Basic default.
-    ''' </summary>
     Private TxBufLength As Byte
     ' //////////////////////////////////////////////////////////////////////////////////////
     Private Const InitFileName As String = "\RFP991.ini"
@@ -73,10 +52,6 @@ Partial Public Class Form1
     Friend WithEvents txbFreq As TextBox
     Friend WithEvents AppendAToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents EditEToolStripMenuItem1 As ToolStripMenuItem
-    ''' <summary>
-    ''' A ToolStripComboBox wraps a ComboBox inside a menu, and its ComboBox property gives access
-    ''' to the underlying control.
-    ''' </summary>
     Friend WithEvents cbBookSelect As ToolStripComboBox
     Friend WithEvents HelpHToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents AboutVToolStripMenuItem As ToolStripMenuItem
