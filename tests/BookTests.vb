@@ -51,6 +51,25 @@ Public Class BookTests
                     {f.cbMode.Text, f.nudVFOA.Value.ToString(), f.nudSQlevel.Value.ToString(), f.nudWidth.Value.ToString(),
                      f.cbNarrow.Checked.ToString(), f.rbAMP2.Checked.ToString()})
                 Ui.Receives(radio, "MD04", "FA145000000", "SQ0020", "SH012", "NA01", "PA02")
+
+                ' A second editor: two Deletes one after the other each take the row then shown.
+                f.AppendAToolStripMenuItem.PerformClick()
+                Dim left As New List(Of Integer)
+                Dim t As Timer = Ui.Answer(answerForm:=
+                    Sub(d)
+                        Dim grid As DataGridView = CType(d, Form2).DataGridView1
+                        For i As Integer = 1 To 2
+                            grid.CurrentCell = grid.Rows(0).Cells(0)
+                            grid.Rows(0).Selected = True
+                            Ui.Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                            left.Add(grid.Rows.Count)
+                        Next
+                        CType(d.AcceptButton, Button).PerformClick()
+                    End Sub)
+                f.EditEToolStripMenuItem1.PerformClick()
+                t.Stop()
+                Assert.Equal({2, 1}, left)
+                Assert.Equal({"145000000"}, f.cbBookSelect.Items.Cast(Of String)())
             End Sub)
         File.Delete(csv)
     End Sub
